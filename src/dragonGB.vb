@@ -129,11 +129,6 @@ Namespace dragonGB
             MyBase.OnMouseUp(e)
         End Sub
 
-        Protected Overrides Sub OnEnabledChanged(ByVal e As System.EventArgs)
-            MyBase.OnEnabledChanged(e)
-            Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim pressed As Boolean = m_ButtonState = States.On
             dragonGL.GradientPainter.Paint(e.Graphics, ClientRectangle, If(pressed, m_ButtonGradientColor2, m_ButtonGradientColor1), If(pressed, m_ButtonGradientColor1, m_ButtonGradientColor2), Enabled, m_ButtonText, m_ButtonFont, m_ButtonTextAlignment)

@@ -66,11 +66,6 @@ Namespace dragonGL
             End Set
         End Property
 
-        Protected Overrides Sub OnEnabledChanged(ByVal e As System.EventArgs)
-            MyBase.OnEnabledChanged(e)
-            Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             GradientPainter.Paint(e.Graphics, ClientRectangle, m_LabelGradientColor1, m_LabelGradientColor2, Enabled, m_LabelText, m_LabelFont, m_LabelTextAlignment)
         End Sub

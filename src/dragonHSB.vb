@@ -126,11 +126,6 @@ Namespace dragonHSB
             End If
         End Sub
 
-        Protected Overrides Sub OnEnabledChanged(ByVal e As System.EventArgs)
-            MyBase.OnEnabledChanged(e)
-            Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             g.Clear(SystemColors.ControlLight)

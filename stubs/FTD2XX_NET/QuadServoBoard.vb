@@ -38,18 +38,13 @@ Friend Class QuadServoBoard
         Dim lastIsNumber As Boolean = Double.TryParse(last, NumberStyles.Float, CultureInfo.InvariantCulture, value)
 
         Select Case fields(0) & " " & fields.Length
-            Case "Ac 2"
-                Return Number(accelerations(servo))
-            Case "Ac 3"
-                If Not lastIsNumber Then Return Unknown
-                accelerations(servo) = value
-                Return Number(accelerations(servo))
-            Case "Sr 2"
-                Return Number(dutyCycles(servo))
-            Case "Sr 3"
-                If Not lastIsNumber Then Return Unknown
-                dutyCycles(servo) = value
-                Return Number(dutyCycles(servo))
+            Case "Ac 2", "Ac 3", "Sr 2", "Sr 3"
+                Dim values() As Double = If(fields(0) = "Ac", accelerations, dutyCycles)
+                If fields.Length = 3 Then
+                    If Not lastIsNumber Then Return Unknown
+                    values(servo) = value
+                End If
+                Return Number(values(servo))
             Case "Sb 3"
                 dutyCycles(servo) = storedDutyCycles(servo, position)
                 Return Number(dutyCycles(servo))

@@ -16,15 +16,16 @@ Public Class MainFormTests
         Dim failure As Exception = Nothing
         Dim uiThread As New Thread(
             Sub()
-                Dim form As frmMain = Quad_Servo_Control.My.Forms.frmMain
+                Dim form As frmMain = Nothing
                 Try
+                    form = Quad_Servo_Control.My.Forms.frmMain
                     form.Show()
                     Application.DoEvents()
                     test(form)
                 Catch ex As Exception
                     failure = ex
                 Finally
-                    form.Close()
+                    If form IsNot Nothing Then form.Close()
                 End Try
             End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)
