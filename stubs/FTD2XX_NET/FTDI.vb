@@ -8,7 +8,6 @@ Public Class FTDI
         FT_OK = 0
         FT_INVALID_HANDLE = 1
         FT_DEVICE_NOT_FOUND = 2
-        FT_DEVICE_NOT_OPENED = 3
     End Enum
 
     Public Class FT_PURGE
@@ -22,7 +21,7 @@ Public Class FTDI
     Private board As New QuadServoBoard
     Private isOpen As Boolean = False
     Private txLine As New List(Of Byte)
-    Private rxQueue As New Queue(Of Byte)
+    Private rxBytes As New Queue(Of Byte)
 
     Public Function OpenByIndex(ByVal index As UInteger) As FT_STATUS
         Return Open(index = BoardIndex)
@@ -44,7 +43,7 @@ Public Class FTDI
 
     Public Function Purge(ByVal purgemask As UInteger) As FT_STATUS
         If Not isOpen Then Return FT_STATUS.FT_INVALID_HANDLE
-        If (purgemask And FT_PURGE.FT_PURGE_RX) <> 0 Then rxQueue.Clear()
+        If (purgemask And FT_PURGE.FT_PURGE_RX) <> 0 Then rxBytes.Clear()
         If (purgemask And FT_PURGE.FT_PURGE_TX) <> 0 Then txLine.Clear()
         Return FT_STATUS.FT_OK
     End Function
@@ -62,7 +61,7 @@ Public Class FTDI
             If dataBuffer(i) = 13 Then
                 Dim reply As String = board.Answer(System.Text.Encoding.ASCII.GetString(txLine.ToArray())) & vbCr
                 For Each b As Byte In System.Text.Encoding.ASCII.GetBytes(reply)
-                    rxQueue.Enqueue(b)
+                    rxBytes.Enqueue(b)
                 Next
                 txLine.Clear()
             Else
@@ -76,15 +75,15 @@ Public Class FTDI
     Public Function GetRxBytesAvailable(ByRef RxQueue As UInteger) As FT_STATUS
         RxQueue = 0
         If Not isOpen Then Return FT_STATUS.FT_INVALID_HANDLE
-        RxQueue = CUInt(Me.rxQueue.Count)
+        RxQueue = CUInt(rxBytes.Count)
         Return FT_STATUS.FT_OK
     End Function
 
     Public Function Read(ByVal dataBuffer() As Byte, ByVal numBytesToRead As UInteger, ByRef numBytesRead As UInteger) As FT_STATUS
         numBytesRead = 0
         If Not isOpen Then Return FT_STATUS.FT_INVALID_HANDLE
-        Do While numBytesRead < numBytesToRead AndAlso rxQueue.Count > 0
-            dataBuffer(CInt(numBytesRead)) = rxQueue.Dequeue()
+        Do While numBytesRead < numBytesToRead AndAlso rxBytes.Count > 0
+            dataBuffer(CInt(numBytesRead)) = rxBytes.Dequeue()
             numBytesRead += 1UI
         Loop
         Return FT_STATUS.FT_OK
