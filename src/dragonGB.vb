@@ -133,9 +133,9 @@ Namespace dragonGB
             Dim pressed As Boolean = m_ButtonState = States.On
             dragonGL.GradientPainter.Paint(e.Graphics, ClientRectangle, If(pressed, m_ButtonGradientColor2, m_ButtonGradientColor1), If(pressed, m_ButtonGradientColor1, m_ButtonGradientColor2), Enabled, m_ButtonText, m_ButtonFont, m_ButtonTextAlignment)
             If m_ButtonImage IsNot Nothing Then
-                Dim bit As Integer = CInt(Math.Log(m_ButtonImageAlignment, 2))
-                Dim x As Integer = (ClientSize.Width - m_ButtonImage.Width) * (bit Mod 4) \ 2
-                Dim y As Integer = (ClientSize.Height - m_ButtonImage.Height) * (bit \ 4) \ 2
+                Dim cell As Point = dragonGL.GradientPainter.Cell(m_ButtonImageAlignment)
+                Dim x As Integer = (ClientSize.Width - m_ButtonImage.Width) * cell.X \ 2
+                Dim y As Integer = (ClientSize.Height - m_ButtonImage.Height) * cell.Y \ 2
                 If Enabled Then
                     e.Graphics.DrawImage(m_ButtonImage, x, y, m_ButtonImage.Width, m_ButtonImage.Height)
                 Else

@@ -76,9 +76,17 @@ Namespace dragonGL
     ''' </summary>
     Friend Module GradientPainter
         ''' <summary>
+        ''' The column (X) and row (Y) of an alignment, each 0 (near), 1 (centre) or 2 (far).
+        ''' ContentAlignment's flags run TopLeft = 2^0 to BottomRight = 2^10, four bits a row.
+        ''' </summary>
+        Public Function Cell(ByVal alignment As ContentAlignment) As Point
+            Dim bit As Integer = CInt(Math.Log(alignment, 2))
+            Return New Point(bit Mod 4, bit \ 4)
+        End Function
+
+        ''' <summary>
         ''' Fills the rectangle with the gradient (grey while disabled) and writes the text at the
-        ''' alignment. ContentAlignment's flags run TopLeft = 2^0 to BottomRight = 2^10, four bits
-        ''' a row, so the bit number gives the column (Near, Center, Far) and the row.
+        ''' alignment.
         ''' </summary>
         Public Sub Paint(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal color1 As Color, ByVal color2 As Color, ByVal enabled As Boolean, ByVal text As String, ByVal font As Font, ByVal alignment As ContentAlignment)
             If bounds.Width <= 0 OrElse bounds.Height <= 0 Then Exit Sub
@@ -89,10 +97,9 @@ Namespace dragonGL
             Using brush As New Drawing2D.LinearGradientBrush(bounds, color1, color2, Drawing2D.LinearGradientMode.Horizontal)
                 g.FillRectangle(brush, bounds)
             End Using
-            Dim bit As Integer = CInt(Math.Log(alignment, 2))
             Using format As New StringFormat, textBrush As New SolidBrush(If(enabled, SystemColors.ControlText, SystemColors.GrayText))
-                format.Alignment = CType(bit Mod 4, StringAlignment)
-                format.LineAlignment = CType(bit \ 4, StringAlignment)
+                format.Alignment = CType(Cell(alignment).X, StringAlignment)
+                format.LineAlignment = CType(Cell(alignment).Y, StringAlignment)
                 g.DrawString(text, font, textBrush, bounds, format)
             End Using
         End Sub
