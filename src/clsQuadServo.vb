@@ -30,12 +30,12 @@ Partial Public Class clsQuadServo
 
     Private Sub tmrDisableServo0_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo0.Tick
         Try
+            ' The timer is cleared before the send, so each move leads to one switch-off command
+            ' rather than a repeating one, even when the send fails.
+            tmrDisableServo0.Enabled = False
             ' Sends the ServoPosition command with position 7, for example "Sb 0 7".
             Dim cmd As String = "Sb " & 0 & " " & 7
             SendQS(cmd, True)
-            ' The timer is cleared only after the send, so each move leads to one switch-off
-            ' command rather than a repeating one.
-            tmrDisableServo0.Enabled = False
         Catch ex As Exception
 
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
@@ -43,27 +43,27 @@ Partial Public Class clsQuadServo
     End Sub
     Private Sub tmrDisableServo1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo1.Tick
         Try
+            tmrDisableServo1.Enabled = False
             Dim cmd As String = "Sb " & 1 & " " & 7
             SendQS(cmd, True)
-            tmrDisableServo1.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
     End Sub
     Private Sub tmrDisableServo2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo2.Tick
         Try
+            tmrDisableServo2.Enabled = False
             Dim cmd As String = "Sb " & 2 & " " & 7
             SendQS(cmd, True)
-            tmrDisableServo2.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
     End Sub
     Private Sub tmrDisableServo3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo3.Tick
         Try
+            tmrDisableServo3.Enabled = False
             Dim cmd As String = "Sb " & 3 & " " & 7
             SendQS(cmd, True)
-            tmrDisableServo3.Enabled = False
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
@@ -93,9 +93,9 @@ Partial Public Class clsQuadServo
     End Sub
     Private Function FormatLength(ByVal data As Double)
         Try
-            ' Always writes three decimals, so 1.5 becomes "1.500" and 2 becomes "2.000". On
-            ' failure the value is sent as "0".
-            Return Format(data, "0.000")
+            ' Always writes three decimals with a decimal point, whatever the culture, so 1.5
+            ' becomes "1.500" and 2 becomes "2.000". On failure the value is sent as "0".
+            Return data.ToString("0.000", Globalization.CultureInfo.InvariantCulture)
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
             Return "0"

@@ -607,12 +607,13 @@ Public Class frmMain
                 Case Is = 0
                     'Disable UI
                     tmrDigitalInputs.Enabled = False
+                    ' Zero stops the repeat test too, as its interval box is disabled below.
+                    numRepeatInterval.Value = 0
                     'close
                     clsQS.Close_USB_Device()
                     UpdateStatusListBox(0, "Disconnect")
                     ' Zero in FT_Status is the only value treated as success. Any other value logs
-                    ' FAIL and leaves the button text, the UI and the stopped input timer as they
-                    ' are.
+                    ' FAIL and leaves the button text, the UI and the stopped timers as they are.
                     If clsQS.FT_Status = 0 Then
                         UpdateStatusListBox(1, "PASS")
                         btnDeviceConnection.ButtonText = "Connect"
@@ -620,7 +621,7 @@ Public Class frmMain
                     Else
                         UpdateStatusListBox(1, "FAIL")
                         ' A close failure keeps the button on "Disconnect" and the controls
-                        ' enabled, with input polling already stopped.
+                        ' enabled, with input polling and the repeat test already stopped.
                         Exit Function
                     End If
                     'Revert UI

@@ -237,6 +237,12 @@ Public Class MainFormTests
                 Assert.Contains(Line("Sb 2 3", "0.200"), Log(form))
                 Assert.Equal(0.2, form.hsbServoDutyCycle.Value, 6)
                 Assert.Equal("0.200", form.txtServoDutyCycle.Text)
+
+                ' Under a culture with a decimal comma the board still gets a decimal point.
+                Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                form.rboStorePosition.Checked = True
+                Click(form.btnPosition1)
+                Assert.Contains(Line("Si 2 1 0.200", "0.100 0.200 0.000 0.200 0.000 0.000 0.000 0.000"), Log(form))
             End Sub)
     End Sub
 
@@ -270,6 +276,13 @@ Public Class MainFormTests
 
                 form.numRepeatInterval.Value = 0
                 Dim count As String = form.txtRepeatCount.Text
+                WaitFor(Function() False, 400)
+                Assert.Equal(count, form.txtRepeatCount.Text)
+
+                ' Disconnecting stops it too.
+                form.numRepeatInterval.Value = 100
+                Click(form.btnDeviceConnection)
+                count = form.txtRepeatCount.Text
                 WaitFor(Function() False, 400)
                 Assert.Equal(count, form.txtRepeatCount.Text)
             End Sub)
