@@ -34,8 +34,8 @@ Partial Public Class clsQuadServo
             ' rather than a repeating one, even when the send fails.
             tmrDisableServo0.Enabled = False
             ' Sends the ServoPosition command with position 7, for example "Sb 0 7".
-            Dim cmd As String = "Sb " & 0 & " " & 7
-            SendQS(cmd, True)
+            Dim strCmd As String = Cmd.ServoPosition & " " & 0 & " " & 7
+            SendQS(strCmd, True)
         Catch ex As Exception
 
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
@@ -44,8 +44,8 @@ Partial Public Class clsQuadServo
     Private Sub tmrDisableServo1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo1.Tick
         Try
             tmrDisableServo1.Enabled = False
-            Dim cmd As String = "Sb " & 1 & " " & 7
-            SendQS(cmd, True)
+            Dim strCmd As String = Cmd.ServoPosition & " " & 1 & " " & 7
+            SendQS(strCmd, True)
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
@@ -53,8 +53,8 @@ Partial Public Class clsQuadServo
     Private Sub tmrDisableServo2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo2.Tick
         Try
             tmrDisableServo2.Enabled = False
-            Dim cmd As String = "Sb " & 2 & " " & 7
-            SendQS(cmd, True)
+            Dim strCmd As String = Cmd.ServoPosition & " " & 2 & " " & 7
+            SendQS(strCmd, True)
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
@@ -62,8 +62,8 @@ Partial Public Class clsQuadServo
     Private Sub tmrDisableServo3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrDisableServo3.Tick
         Try
             tmrDisableServo3.Enabled = False
-            Dim cmd As String = "Sb " & 3 & " " & 7
-            SendQS(cmd, True)
+            Dim strCmd As String = Cmd.ServoPosition & " " & 3 & " " & 7
+            SendQS(strCmd, True)
         Catch ex As Exception
             MsgBox(ex.Message + vbCrLf + ex.StackTrace)
         End Try
