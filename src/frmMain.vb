@@ -770,7 +770,6 @@ Public Class frmMain
                     ' it having added and selected the last line. On an empty list SelectedItem is
                     ' Nothing, and this line throws into the message box.
                     Dim buffRaw As String = lstStatus.SelectedItem.ToString
-                    Dim totalLength As Integer = lstStatus.SelectedItem.ToString.Length
                     ' The result column starts at character 57 (62 - 5). A "Connect" line gets 50
                     ' dots and then "PASS", so results line up in the fixed-width Courier list. A
                     ' line already 57 characters or longer gets no dots.
