@@ -4,7 +4,7 @@ Imports Quad_Servo_Control
 Imports Xunit
 
 ''' <summary>
-''' Each job of the window, through the form's own handlers and controls, against the stand-in
+''' Each feature of the window, through the form's own handlers and controls, against the stand-in
 ''' board of stubs/FTD2XX_NET.
 ''' </summary>
 Public Class MainFormTests
